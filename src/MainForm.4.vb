@@ -74,6 +74,10 @@ Partial Public Class MainForm
         WebBrowser1.Navigate(TbxWebAddress.Text)
     End Sub
 
+    Private Sub BtnExpand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExpand.Click
+        SplitContainerControl1.Collapsed = Not SplitContainerControl1.Collapsed
+    End Sub
+
 #End Region
 
 #Region "Weight Reader & Control"

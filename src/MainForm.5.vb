@@ -394,6 +394,42 @@ Filter_DO:
         End If
     End Sub
 
+    Private Sub BtnScrap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnScrap.Click
+        TbxMasterSheetNo.Text = "SCRAP"
+        TbxMasterSheetNo_KeyDown(TbxMasterSheetNo, New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    Private Sub BtnINCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnINCancel.Click
+        DeleteINData()
+        ClearControl()
+        GenLicensePlateCbo()
+    End Sub
+
+    Private Sub BtnOutCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOutCancel.Click
+        DeleteOUTData()
+        ClearControl()
+        GenLicensePlateCbo()
+    End Sub
+
+    Private Sub BtnCutStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCutStock.Click
+        Try
+            sqlconn.Open()
+            Dim sqlCmd As SqlCommand = sqlconn.CreateCommand
+            sqlCmd.CommandType = CommandType.StoredProcedure
+            sqlCmd.CommandText = "[CSTS000_CUT_STOCK]"
+            sqlCmd.Parameters.AddWithValue("@p_TRANS_NO", TbxTransaction.Text.Trim)
+            sqlCmd.Parameters.AddWithValue("@p_USER_ID", LoginUser)
+            sqlCmd.ExecuteNonQuery()
+            MsgBox("Cut Stock Completed.")
+            BtnCutStock.Enabled = False
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        Finally
+            sqlconn.Close()
+        End Try
+    End Sub
+
 #End Region
+
 
 End Class
