@@ -178,6 +178,7 @@ Public Class TdsWriter
     End Function
 
     Public Sub [Error](msg As String, proc As String)
+        msg = Regex.Replace(msg, "^SQLite error\s*", "")
         B(&HAA) : U16(4 + 1 + 1 + 2 + msg.Length * 2 + 1 + 1 + proc.Length * 2 + 4)
         I32(50000) : B(1) : B(16)
         U16(msg.Length) : Raw(Encoding.Unicode.GetBytes(msg))
