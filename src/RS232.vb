@@ -39,6 +39,8 @@ Public Class RS232
                 Array.Copy(buffer, chunk, n)
                 context.Post(Sub() RaiseEvent Datareceived(chunk), Nothing)
             Catch ex As TimeoutException
+            Catch ex As IO.IOException
+                ' A read that found nothing after all; the line stays open.
             Catch ex As Exception
                 Exit While
             End Try

@@ -2,7 +2,27 @@
 ' loopback and the scale's pseudo-terminal) and then the program itself through its own start, on
 ' a UI thread of its own. Message boxes are closed as they open and their texts kept; the login
 ' dialog is answered from LoginAnswers.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<CollectionDefinition("App")>
+Public Class AppCollection
+    Implements ICollectionFixture(Of AppFixture)
+End Class
+
+Public Class AppFixture
+    Implements IDisposable
+
+    Public Sub New()
+        Try
+            Harness.Start()
+        Catch
+            Harness.Stop()
+            Throw
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Harness.Stop()
+    End Sub
+End Class
 
 Public Module Harness
     Public Const ScalePort As String = "/dev/ttyS20"
@@ -11,9 +31,11 @@ Public Module Harness
     Public ReadOnly LoginAnswers As New Queue(Of String())
     Public StartMessages As String()
 
-    Private started As Boolean
+    Private ReadOnly helpers As New List(Of Process)
     Private uiThread As Threading.Thread
     Private watcher As Timer
+    Private startError As Exception
+    Private answering As Boolean
 
     Public ReadOnly Property MainWindow() As MainForm
         Get
@@ -22,9 +44,8 @@ Public Module Harness
     End Property
 
     Public Sub Start()
-        If started Then Return
-        started = True
-        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), "vallaria-tests-" & Process.GetCurrentProcess().Id)
+        Dim data As String = IO.Path.Combine(IO.Path.GetTempPath(), "vallaria-tests")
+        If IO.Directory.Exists(data) Then IO.Directory.Delete(data, True)
         Background("mono", "SqlServer.exe 1433 " & data)
         WaitFor(Function() PortOpen(1433), 30)
         Exec("INSERT INTO CSTS_USER (USER_ID, PASSWORD) VALUES (@U, @P)", "@U", "op", "@P", "pw")
@@ -38,32 +59,58 @@ Public Module Harness
                 watcher = New Timer With {.Interval = 50}
                 AddHandler watcher.Tick, AddressOf Watch
                 watcher.Start()
-                GetType(MainForm).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
+                Try
+                    GetType(MainForm).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
+                Catch ex As Exception
+                    startError = ex
+                End Try
             End Sub)
         uiThread.SetApartmentState(Threading.ApartmentState.STA)
         uiThread.IsBackground = True
         uiThread.Start()
-        WaitFor(Function() MainWindow IsNot Nothing AndAlso MainWindow.Visible, 60)
+        WaitFor(Function()
+                    If startError IsNot Nothing Then Throw New Exception("start failed", startError)
+                    Return LoginUser <> "" AndAlso Application.OpenForms.OfType(Of LoginForm).Count = 0 AndAlso MainWindow.Visible
+                End Function, 60)
         StartMessages = TakeMessages()
     End Sub
 
     ' Closes message boxes, keeping their text, and answers the login dialog.
     Private Sub Watch(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            WatchForms()
+        Catch ex As Exception
+            SyncLock Messages
+                Messages.Add(ex.ToString())
+            End SyncLock
+        End Try
+    End Sub
+
+    Private Sub WatchForms()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType().Name = "MessageBoxForm" Then
                 SyncLock Messages
                     Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 End SyncLock
                 f.Close()
-            ElseIf TypeOf f Is LoginForm AndAlso LoginAnswers.Count > 0 Then
+            ElseIf TypeOf f Is LoginForm AndAlso LoginAnswers.Count > 0 AndAlso Not answering Then
                 Dim login As LoginForm = CType(f, LoginForm)
                 Dim answer As String() = LoginAnswers.Dequeue()
+                ' Clicked after this tick returns: a tick that opens a message box would hold the
+                ' timer until the box closes.
+                answering = True
                 If answer Is Nothing Then
-                    login.BtnCancel.PerformClick()
+                    login.BeginInvoke(New Action(Sub()
+                                                     login.BtnCancel.PerformClick()
+                                                     answering = False
+                                                 End Sub))
                 Else
                     login.TbxUserID.Text = answer(0)
                     login.TbxPassword.Text = answer(1)
-                    login.BtnOK.PerformClick()
+                    login.BeginInvoke(New Action(Sub()
+                                                     login.BtnOK.PerformClick()
+                                                     answering = False
+                                                 End Sub))
                 End If
             End If
         Next
@@ -94,21 +141,26 @@ Public Module Harness
     Public Sub WaitFor(ByVal condition As Func(Of Boolean), ByVal seconds As Integer)
         Dim limit As Date = Date.Now.AddSeconds(seconds)
         While Not condition()
-            If Date.Now > limit Then Throw New TimeoutException("condition not met in " & seconds & " s")
+            If Date.Now > limit Then Throw New TimeoutException("condition not met in " & seconds & " s; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name & If(f.Visible, "", " (hidden)"))) & "; messages: " & String.Join(" | ", Messages))
             Threading.Thread.Sleep(50)
         End While
     End Sub
 
-    ' Writes a frame to the scale's end of the line a few bytes at a time, as a slow line gives it.
-    Public Sub SendFrame(ByVal frame As String)
-        Using s As New IO.FileStream(ScaleEnd, IO.FileMode.Open, IO.FileAccess.Write)
-            Dim bytes As Byte() = Text.Encoding.ASCII.GetBytes(frame)
-            For i As Integer = 0 To bytes.Length - 1 Step 4
-                s.Write(bytes, i, Math.Min(4, bytes.Length - i))
-                s.Flush()
-                Threading.Thread.Sleep(20)
-            Next
-        End Using
+    ' Writes a frame to the scale's end of the line a few bytes at a time, as a slow line gives it,
+    ' and again, as a scale sends it over and over, until the raw weight box shows weight.
+    Public Sub SendFrameUntil(ByVal frame As String, ByVal weight As String, Optional ByVal seconds As Integer = 10)
+        Dim bytes As Byte() = Text.Encoding.ASCII.GetBytes(frame)
+        WaitFor(Function()
+                    Using s As New IO.FileStream(ScaleEnd, IO.FileMode.Open, IO.FileAccess.Write)
+                        For i As Integer = 0 To bytes.Length - 1 Step 4
+                            s.Write(bytes, i, Math.Min(4, bytes.Length - i))
+                            s.Flush()
+                            Threading.Thread.Sleep(20)
+                        Next
+                    End Using
+                    Threading.Thread.Sleep(200)
+                    Return UI(Function() MainWindow.TbxRawWt.Text) = weight
+                End Function, seconds)
     End Sub
 
     Public Function Connect(Optional ByVal catalog As String = "CSMetal_SCALE") As SqlConnection
@@ -130,8 +182,14 @@ Public Module Harness
     End Function
 
     Private Sub Background(ByVal file As String, ByVal args As String)
-        Dim p As Process = Process.Start(New ProcessStartInfo(file, args) With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not p.HasExited Then p.Kill()
+        helpers.Add(Process.Start(New ProcessStartInfo(file, args) With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}))
+    End Sub
+
+    Public Sub [Stop]()
+        If MainWindow IsNot Nothing Then UI(Sub() Application.Exit())
+        For Each p As Process In helpers
+            If Not p.HasExited Then p.Kill()
+        Next
     End Sub
 
     Private Function PortOpen(ByVal port As Integer) As Boolean

@@ -1,7 +1,7 @@
 ' J1-J5: login, the scale's line, its three frame formats, Get Weight and Up/Down.
+<Collection("App")>
 Public Class StartAndScaleTests
     Public Sub New()
-        Harness.Start()
         TakeMessages()
     End Sub
 
@@ -50,8 +50,7 @@ Public Class StartAndScaleTests
     Public Sub ReadWeight_EachBranchFrameShowsInRawWeight(ByVal branch As String, ByVal frame As String, ByVal weight As String)
         ConnectScale(branch)
         Try
-            SendFrame(frame)
-            WaitFor(Function() UI(Function() MainWindow.TbxRawWt.Text) = weight, 10)
+            SendFrameUntil(frame, weight)
         Finally
             UI(Sub() MainWindow.BtnConnect.PerformClick())
         End Try
@@ -61,8 +60,7 @@ Public Class StartAndScaleTests
     Public Sub ReadWeight_NegativeWellgrowFrameKeepsSign()
         ConnectScale("WELLGROW")
         Try
-            SendFrame(vbCr & "-000300ABCDEFGHI" & ChrW(3))
-            WaitFor(Function() UI(Function() MainWindow.TbxRawWt.Text) = "-000300", 10)
+            SendFrameUntil(vbCr & "-000300ABCDEFGHI" & ChrW(3), "-000300")
         Finally
             UI(Sub() MainWindow.BtnConnect.PerformClick())
         End Try
