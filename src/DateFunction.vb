@@ -8,6 +8,7 @@ Module DateFunction
 
     ' dd/MM/yyyy to yyyy-MM-dd, the text CONVERT(VARCHAR(10), date, 20) gives.
     Public Function ThDate2DBDate(ByVal ThDate As String) As String
-        Return Date.ParseExact(ThDate.Trim, "dd/MM/yyyy", DateCulture).ToString("yyyy-MM-dd", DateCulture)
+        Dim part() As String = ThDate.Trim.Split("/"c)
+        Return part(2) & "-" & part(1) & "-" & part(0)
     End Function
 End Module

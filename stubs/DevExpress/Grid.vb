@@ -1,5 +1,6 @@
-' Stand-in for the grid control: a DataGridView shown by the main view, with a footer for column sums
-' and, for a level with a relation, a second DataGridView of the focused row's child rows.
+' Stand-in for the grid control: a DataGridView shown by the main view, with a footer for column sums,
+' a navigator that appends and removes rows and, for a level with a relation, a second DataGridView of
+' the focused row's child rows.
 Namespace DevExpress.XtraGrid
     Public Class GridColumnSummaryItem
         Private ReadOnly column As GridColumn
@@ -59,6 +60,7 @@ Namespace DevExpress.XtraGrid
         Private ReadOnly mainGrid As DataGridView = NewGrid(mainSource)
         Private detailGrid As DataGridView
         Private ReadOnly footer As New Label With {.Dock = DockStyle.Bottom, .Height = 26, .Visible = False, .TextAlign = ContentAlignment.MiddleRight}
+        Private ReadOnly navigator As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 30, .Visible = False}
         Private initializing As Boolean
         Private _dataSource As Object
         Private _dataMember As String = ""
@@ -74,13 +76,18 @@ Namespace DevExpress.XtraGrid
         Public Sub New()
             Me.Controls.Add(mainGrid)
             Me.Controls.Add(footer)
+            Dim append As New Button With {.Text = "+", .Size = New Size(30, 24)}, remove As New Button With {.Text = "-", .Size = New Size(30, 24)}
+            AddHandler append.Click, Sub() mainSource.Position = mainSource.IndexOf(mainSource.AddNew())
+            AddHandler remove.Click, Sub() If mainSource.Current IsNot Nothing Then mainSource.RemoveCurrent()
+            navigator.Controls.AddRange({append, remove})
+            Me.Controls.Add(navigator)
             AddHandler mainGrid.KeyDown, Sub(sender, e)
                                              OnKeyDown(e)
                                              ' Enter on a read-only grid picks the row instead of moving down.
                                              If e.KeyCode = Keys.Enter AndAlso mainGrid.ReadOnly Then e.Handled = True
                                          End Sub
             AddHandler mainGrid.DoubleClick, Sub(sender, e) OnDoubleClick(e)
-            AddHandler mainSource.ListChanged, Sub() UpdateFooter()
+            AddHandler mainSource.ListChanged, AddressOf ListChanged
         End Sub
 
         Private Shared Function NewGrid(source As BindingSource) As DataGridView
@@ -144,6 +151,7 @@ Namespace DevExpress.XtraGrid
             view.Attach(mainGrid, mainSource, UseEmbeddedNavigator)
             view.Appearance.FooterPanel.ApplyTo(footer)
             footer.Visible = view.OptionsView.ShowFooter
+            navigator.Visible = UseEmbeddedNavigator AndAlso view.OptionsBehavior.Editable
 
             Dim level = LevelTree.Nodes.FirstOrDefault(Function(n) n.RelationName <> "" AndAlso TypeOf n.LevelTemplate Is GridView)
             If level IsNot Nothing AndAlso _dataSource IsNot Nothing Then
@@ -163,6 +171,15 @@ Namespace DevExpress.XtraGrid
         Private Sub SourceInitialized(sender As Object, e As EventArgs)
             RemoveHandler CType(sender, ISupportInitializeNotification).Initialized, AddressOf SourceInitialized
             Rebuild()
+        End Sub
+
+        ' Mono's grid shows a committed new row a second time: once the commit is done, the rows are read
+        ' from the list again.
+        Private Sub ListChanged(sender As Object, e As ListChangedEventArgs)
+            UpdateFooter()
+            If mainGrid.Rows.Count > mainSource.Count AndAlso mainGrid.IsHandleCreated Then
+                mainGrid.BeginInvoke(New MethodInvoker(Sub() mainSource.ResetBindings(False)))
+            End If
         End Sub
 
         Private Sub UpdateFooter()

@@ -217,8 +217,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If Columns.Count = 0 Then AddColumns(list.GetItemProperties(Nothing))
 
             grid.ReadOnly = Not OptionsBehavior.Editable
-            grid.AllowUserToAddRows = OptionsBehavior.Editable AndAlso allowAddRemove
-            grid.AllowUserToDeleteRows = grid.AllowUserToAddRows
+            ' Rows are appended by the navigator: Mono's new-row line loses rows that a reload adds to the list.
+            grid.AllowUserToAddRows = False
+            grid.AllowUserToDeleteRows = OptionsBehavior.Editable AndAlso allowAddRemove
             grid.RowHeadersVisible = OptionsView.ShowIndicator
             grid.AllowUserToOrderColumns = OptionsCustomization.AllowColumnMoving
             grid.AutoSizeColumnsMode = If(OptionsView.ColumnAutoWidth, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
