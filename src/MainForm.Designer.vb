@@ -684,7 +684,7 @@ Partial Class MainForm
         '
         Me.TbxNetWt.Location = New System.Drawing.Point(265, 56)
         Me.TbxNetWt.Name = "TbxNetWt"
-        Me.TbxNetWt.Properties.Mask.EditMask = "n0"
+        Me.TbxNetWt.Properties.Mask.EditMask = "f0"
         Me.TbxNetWt.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
         Me.TbxNetWt.Properties.ReadOnly = True
         Me.TbxNetWt.Size = New System.Drawing.Size(120, 24)
@@ -826,7 +826,7 @@ Partial Class MainForm
         '
         Me.TbxSumNetWt.Location = New System.Drawing.Point(58, 12)
         Me.TbxSumNetWt.Name = "TbxSumNetWt"
-        Me.TbxSumNetWt.Properties.Mask.EditMask = "n0"
+        Me.TbxSumNetWt.Properties.Mask.EditMask = "f0"
         Me.TbxSumNetWt.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Numeric
         Me.TbxSumNetWt.Properties.ReadOnly = True
         Me.TbxSumNetWt.Size = New System.Drawing.Size(110, 24)
