@@ -18,7 +18,7 @@ Public Class RS232
         port.ReadTimeout = CInt(params(5)) * 1000
         port.WriteTimeout = CInt(params(6)) * 1000
         port.Open()
-        context = If(Threading.SynchronizationContext.Current, New Threading.SynchronizationContext)
+        context = Threading.SynchronizationContext.Current
         Dim reader As New Threading.Thread(AddressOf ReadLoop)
         reader.IsBackground = True
         reader.Start(port)
