@@ -59,6 +59,7 @@ Namespace DevExpress.XtraGrid
         Private ReadOnly mainSource As New BindingSource, detailSource As New BindingSource
         Private ReadOnly mainGrid As DataGridView = NewGrid(mainSource)
         Private detailGrid As DataGridView
+        Private detailView As GridView
         Private ReadOnly footer As New Label With {.Dock = DockStyle.Bottom, .Height = 26, .Visible = False, .TextAlign = ContentAlignment.MiddleRight}
         Private ReadOnly navigator As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 30, .Visible = False}
         Private initializing As Boolean
@@ -77,7 +78,12 @@ Namespace DevExpress.XtraGrid
             Me.Controls.Add(mainGrid)
             Me.Controls.Add(footer)
             Dim append As New Button With {.Text = "+", .Size = New Size(30, 24)}, remove As New Button With {.Text = "-", .Size = New Size(30, 24)}
-            AddHandler append.Click, Sub() mainSource.Position = mainSource.IndexOf(mainSource.AddNew())
+            ' A new row goes into the list at once: Mono's grid commits a pending new row when a cell's value is
+            ' refused, and would lay its rows out again while the refused value is still being edited.
+            AddHandler append.Click, Sub()
+                                         mainSource.Position = mainSource.IndexOf(mainSource.AddNew())
+                                         mainSource.EndEdit()
+                                     End Sub
             AddHandler remove.Click, Sub() If mainSource.Current IsNot Nothing Then mainSource.RemoveCurrent()
             navigator.Controls.AddRange({append, remove})
             Me.Controls.Add(navigator)
@@ -160,10 +166,12 @@ Namespace DevExpress.XtraGrid
                     detailGrid.Dock = DockStyle.Bottom
                     detailGrid.Height = Height \ 3
                     Me.Controls.Add(detailGrid)
+                    AddHandler detailSource.ListChanged, AddressOf DetailListChanged
                 End If
+                detailView = CType(level.LevelTemplate, GridView)
                 detailSource.DataSource = mainSource
                 detailSource.DataMember = level.RelationName
-                CType(level.LevelTemplate, GridView).Attach(detailGrid, detailSource, False)
+                detailView.Attach(detailGrid, detailSource, False)
             End If
             UpdateFooter()
         End Sub
@@ -171,6 +179,12 @@ Namespace DevExpress.XtraGrid
         Private Sub SourceInitialized(sender As Object, e As EventArgs)
             RemoveHandler CType(sender, ISupportInitializeNotification).Initialized, AddressOf SourceInitialized
             Rebuild()
+        End Sub
+
+        ' Mono's grid reads a column's field only when the column is added: when the focused row's child
+        ' rows take the place of an empty list, their columns are laid out again.
+        Private Sub DetailListChanged(sender As Object, e As ListChangedEventArgs)
+            If e.ListChangedType = ListChangedType.PropertyDescriptorChanged Then detailView.Attach(detailGrid, detailSource, False)
         End Sub
 
         ' Mono's grid shows a committed new row a second time: once the commit is done, the rows are read

@@ -138,7 +138,7 @@ Public Class FormsTests
 
             ' The grid's D/O level lists the focused row's D/Os.
             UI(Sub() Focus(f.GridControl1, "TRANS_NO", "2001031501"))
-            Assert.Equal(2, UI(Function() f.GridControl1.Controls.OfType(Of DataGridView)().Last().Rows.Count))
+            Assert.Equal({"MN-1 DO-1", "MN-1 DO-2"}, UI(Function() f.GridControl1.Controls.OfType(Of DataGridView)().Last().Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).FormattedValue & " " & r.Cells(1).FormattedValue).OrderBy(Function(s) s).ToArray()))
             UI(Sub() f.BtnPrint.PerformClick())
             Dim ticket As TSR001 = UI(Function() Application.OpenForms.OfType(Of TSR001)().Single())
             Assert.Equal("TSR001_report.rpt" & vbCrLf & "TRANS_NO = 2001031501", UI(Function() ticket.ReportViewerMini1.CrystalReportViewer1.Text))
@@ -235,20 +235,24 @@ Public Class FormsTests
             Assert.True(full.Valid)
             Assert.Equal({"[CUST CODE] ห้ามเป็นค่าว่าง ", "[ค่ามาตรฐาน -] ห้ามเป็นค่าว่าง ", "[ค่ามาตรฐาน +] ห้ามเป็นค่าว่าง ", "[ค่าน้ำหนักน้อยสุด] ห้ามเป็นค่าว่าง ", "[ค่าน้ำหนักมากสุด] ห้ามเป็นค่าว่าง "}, texts)
 
-            ' MIN_DIFF may not be above 0 and MAX_DIFF not below 0; other columns take any number.
-            UI(Sub() f.DataTable1.Rows.Add("TV", -1D, 1D, Nothing, Nothing, 0, 10))
+            ' Typed through the grid as the operator does: MIN_DIFF may not be above 0 and MAX_DIFF not below 0;
+            ' a refused value stays in its cell, out of the row, until it is corrected and Tab moves on.
+            Dim dgv As DataGridView = UI(Function() f.GridControl1.Controls.OfType(Of DataGridView)().First())
+            UI(Sub() CType(f.GridControl1.Controls.OfType(Of FlowLayoutPanel)().First().Controls(0), Button).PerformClick())
+            UI(Sub() dgv.CurrentCell = dgv.Rows(dgv.Rows.Count - 1).Cells(0))
             Dim results As New List(Of String)
-            For Each c As String In {"MIN_DIFF 1", "MIN_DIFF 0", "MIN_DIFF -2", "MAX_DIFF -1", "MAX_DIFF 0", "WT_MIN -5"}
-                Dim field As String = c.Split(" "c)(0)
-                UI(Sub()
-                       Dim dgv As DataGridView = Focus(f.GridControl1, "CUST_CODE", "TV")
-                       dgv.CurrentCell = dgv.CurrentRow.Cells(dgv.Columns.Cast(Of DataGridViewColumn).First(Function(col) col.DataPropertyName = field).Index)
-                   End Sub)
-                Dim e As New DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs(CDec(c.Split(" "c)(1)))
-                Raise(f, "GridView1_ValidatingEditor", e)
-                results.Add(If(e.Valid, "valid", e.ErrorText))
+            For Each text As String In {"TV", "-5", "99999", "5", "-3", "-1", "0"}
+                results.Add(UI(Function()
+                                   If Not dgv.IsCurrentCellInEditMode Then dgv.BeginEdit(True)
+                                   dgv.EditingControl.Text = text
+                                   dgv.GetType().GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, New Object() {Keys.Tab})
+                                   Return If(dgv.CurrentCell.ErrorText = "", "", dgv.CurrentCell.ErrorText & " " & Convert.ToString(CType(dgv.CurrentRow.DataBoundItem, DataRowView)(dgv.Columns(dgv.CurrentCell.ColumnIndex).DataPropertyName)))
+                               End Function))
             Next
-            Assert.Equal({"เป็นค่ามาตรฐานลบ [ต้องกรอกเป็นค่าติดลบ]", "valid", "valid", "เป็นค่ามาตรฐานบวก [ต้องกรอกมากกว่า 0]", "valid", "valid"}, results)
+            Assert.Equal({"", "", "", "เป็นค่ามาตรฐานลบ [ต้องกรอกเป็นค่าติดลบ] ", "", "เป็นค่ามาตรฐานบวก [ต้องกรอกมากกว่า 0] ", ""}, results)
+            UI(Sub() f.BtnSave.PerformClick())
+            Assert.Equal({"บันทึกข้อมูลเรียบร้อยแล้ว"}, TakeMessages())
+            Assert.Equal("-3 0 -5 99999", String.Join(" ", {"MIN_DIFF", "MAX_DIFF", "WT_MIN", "WT_MAX"}.Select(Function(c) Convert.ToDecimal(Exec("SELECT " & c & " FROM CSTS_DIFF WHERE CUST_CODE = 'TV'")).ToString("0.##"))))
         Finally
             UI(Sub() f.Close())
         End Try
