@@ -70,7 +70,8 @@ CREATE TABLE CSTS_DIFF (
 )
 GO
 
--- IN: a new transaction numbered yyyyMMdd plus a 4-digit count of its IN day.
+-- IN: a new transaction numbered yyyyMMdd plus a 4-digit count of its IN day. Until its OUT weighing,
+-- a transaction carries 0 as its loaded and net weight, which the main form reads as "not yet weighed".
 CREATE PROCEDURE CSTS000_IN
     @p_LICENSE_PLATE NVARCHAR(50),
     @p_IN_DATETIME DATETIME,
@@ -81,8 +82,8 @@ AS
 BEGIN
     SET @p_TRANS_NO = (SELECT CONVERT(VARCHAR(50), ISNULL(MAX(CONVERT(BIGINT, TRANS_NO)), CONVERT(BIGINT, CONVERT(VARCHAR(8), @p_IN_DATETIME, 112)) * 10000) + 1)
                        FROM CSTS_SCALE_TRANS WHERE TRANS_NO LIKE CONVERT(VARCHAR(8), @p_IN_DATETIME, 112) + '____');
-    INSERT INTO CSTS_SCALE_TRANS (TRANS_NO, LICENSE_PLATE, IN_DATE, TRUCK_WT, USER_ID, UPDATE_TIME)
-    VALUES (@p_TRANS_NO, @p_LICENSE_PLATE, @p_IN_DATETIME, @p_TRUCK_WT, @p_USER_ID, GETDATE());
+    INSERT INTO CSTS_SCALE_TRANS (TRANS_NO, LICENSE_PLATE, IN_DATE, TRUCK_WT, LOADED_WT, NET_WT, USER_ID, UPDATE_TIME)
+    VALUES (@p_TRANS_NO, @p_LICENSE_PLATE, @p_IN_DATETIME, @p_TRUCK_WT, 0, 0, @p_USER_ID, GETDATE());
 END
 GO
 
@@ -137,14 +138,14 @@ BEGIN
 END
 GO
 
--- Cancel OUT: the transaction is back to its IN weighing, without D/O rows.
+-- Cancel OUT: the transaction is back to its IN weighing (loaded and net weight 0), without D/O rows.
 CREATE PROCEDURE CSTS000_DELETE_OUT
     @TRANS_NO VARCHAR(50),
     @p_USER_ID VARCHAR(50)
 AS
 BEGIN
     UPDATE CSTS_SCALE_TRANS
-       SET OUT_DATE = NULL, LOADED_WT = NULL, NET_WT = NULL, DO_WT = NULL, DIFF_WT = NULL, DIFF_PERCENT = NULL,
+       SET OUT_DATE = NULL, LOADED_WT = 0, NET_WT = 0, DO_WT = NULL, DIFF_WT = NULL, DIFF_PERCENT = NULL,
            CUSTOMER = NULL, VENDER = NULL, MASTER_LIST = NULL, CUT_STOCK_FLAG = NULL,
            USER_ID = @p_USER_ID, UPDATE_TIME = GETDATE()
      WHERE TRANS_NO = @TRANS_NO;

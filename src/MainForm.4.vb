@@ -167,6 +167,7 @@ Partial Public Class MainForm
         ' transaction.
         ClearControl()
         If CboLICENSE_PLATE.Text.Trim <> "" Then
+            IsValidTruck()
             LoadTransaction()
         End If
     End Sub

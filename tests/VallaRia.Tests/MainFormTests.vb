@@ -32,7 +32,7 @@ Public Class MainFormTests
     Private Shared Sub AddTrans(ByVal no As String, ByVal plate As String, Optional ByVal outDate As Object = Nothing)
         Exec("INSERT INTO CSTS_SCALE_TRANS (TRANS_NO, LICENSE_PLATE, IN_DATE, OUT_DATE, TRUCK_WT, LOADED_WT, NET_WT) VALUES (@N, @P, @I, @O, 5000, @L, @W)",
              "@N", no, "@P", plate, "@I", New Date(2024, 3, 5, 8, 15, 30), "@O", If(outDate, DBNull.Value),
-             "@L", If(outDate Is Nothing, DBNull.Value, CObj(15000)), "@W", If(outDate Is Nothing, DBNull.Value, CObj(10000)))
+             "@L", If(outDate Is Nothing, 0, 15000), "@W", If(outDate Is Nothing, 0, 10000))
     End Sub
 
     ' A D/O of one item on a master sheet in catalog, with its loading check (if any) in checks.
@@ -116,8 +116,9 @@ Public Class MainFormTests
     <Fact>
     Public Sub LeavingPlate_LoadsTransactionOrHighlightsInForUnknownPlate()
         AddTrans("T7A", "J7-1")
+        Exec("INSERT INTO CSTS_TRUCK (LICENSE_PLATE, DRIVER_NAME) VALUES ('J7-1', 'Somchai')")
         LeavePlate("J7-1")
-        Assert.Equal({"T7A", "05/03/2024", "08:15:30", ""}, UI(Function() {MainWindow.TbxTransaction.Text, MainWindow.TbxInDate.Text, MainWindow.TbxInTime.Text, MainWindow.TbxOutDate.Text}))
+        Assert.Equal({"T7A", "05/03/2024", "08:15:30", "", "Somchai"}, UI(Function() {MainWindow.TbxTransaction.Text, MainWindow.TbxInDate.Text, MainWindow.TbxInTime.Text, MainWindow.TbxOutDate.Text, MainWindow.TbxDriverName.Text}))
         Assert.Equal(5000D, Num(MainWindow.TbxTruckWt))
         Assert.Equal({Drawing.Color.DarkGoldenrod, Drawing.Color.PaleVioletRed}, UI(Function() {MainWindow.GC_IN.AppearanceCaption.BackColor, MainWindow.GC_OUT.AppearanceCaption.BackColor}))
         Assert.True(UI(Function() MainWindow.BtnINCancel.Enabled And MainWindow.BtnSave.Enabled))
@@ -129,7 +130,7 @@ Public Class MainFormTests
         Assert.False(UI(Function() MainWindow.BtnINCancel.Enabled))
 
         LeavePlate("J7-NONE")
-        Assert.Equal("", UI(Function() MainWindow.TbxTransaction.Text))
+        Assert.Equal({"", ""}, UI(Function() {MainWindow.TbxTransaction.Text, MainWindow.TbxDriverName.Text}))
         Assert.Equal({Drawing.Color.PaleVioletRed, Drawing.Color.DarkGoldenrod}, UI(Function() {MainWindow.GC_IN.AppearanceCaption.BackColor, MainWindow.GC_OUT.AppearanceCaption.BackColor}))
         Assert.False(UI(Function() MainWindow.BtnSave.Enabled))
         Assert.Empty(TakeMessages())
@@ -193,6 +194,8 @@ Public Class MainFormTests
 
         AddDO("CSMetal_SCALE", "CSMetal_SCALE", "MN-J10", "DO-J10", "CT", 9900, "SCALE_CHECK_OK")
         LeavePlate("J10-1")
+        UI(Sub() MainWindow.BtnSave.PerformClick())
+        Assert.Equal({"Please Get Loaded Weight before Save Data."}, TakeMessages())
         WeighOut(15000)
         EnterSheet("MN-J10")
         UI(Sub() MainWindow.BtnSave.PerformClick())
@@ -259,7 +262,7 @@ Public Class MainFormTests
         LeavePlate("J11-2")
         UI(Sub() MainWindow.BtnOutCancel.PerformClick())
         Assert.Equal({"Delete Data Completed."}, TakeMessages())
-        Assert.Equal("5000||", Exec("SELECT CAST(TRUCK_WT AS INT) || '|' || IFNULL(OUT_DATE, '') || '|' || IFNULL(NET_WT, '') FROM CSTS_SCALE_TRANS WHERE TRANS_NO = 'T11B'"))
+        Assert.Equal("5000||0", Exec("SELECT CAST(TRUCK_WT AS INT) || '|' || IFNULL(OUT_DATE, '') || '|' || IFNULL(NET_WT, '') FROM CSTS_SCALE_TRANS WHERE TRANS_NO = 'T11B'"))
         Assert.Equal("", UI(Function() MainWindow.TbxOutDate.Text))
     End Sub
 
