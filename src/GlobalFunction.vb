@@ -80,6 +80,7 @@ Module GlobalFunction
             End If
             i = i + 1
         End While
+        sr.Close()
         Return uname
     End Function
 
@@ -105,6 +106,7 @@ Module GlobalFunction
             End If
             i = i + 1
         End While
+        sr.Close()
         Return pawd
     End Function
 

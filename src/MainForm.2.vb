@@ -24,23 +24,24 @@ Partial Public Class MainForm
                     ' member names.
                     COMPARAMS(0) = CboCOM.Text
 
-                    ' The line settings follow the saved BRANCH setting, not the combo; a branch
-                    ' not listed here keeps whatever COMPARAMS already holds.
-                    If My.Settings.BRANCH = "WELLGROW" Then
+                    ' The line settings follow the branch chosen in the combo, which the parser
+                    ' reads from the BRANCH setting saved below; a branch not listed here keeps
+                    ' whatever COMPARAMS already holds.
+                    If CboBranch.Text = "WELLGROW" Then
                         COMPARAMS(1) = "2400"
                         COMPARAMS(2) = "8"
                         COMPARAMS(3) = "None"
                         COMPARAMS(4) = "One"
                         COMPARAMS(6) = "1"
                         COMPARAMS(5) = "1"
-                    ElseIf My.Settings.BRANCH = "NAVA" Then
+                    ElseIf CboBranch.Text = "NAVA" Then
                         COMPARAMS(1) = "2400"
                         COMPARAMS(2) = "8"
                         COMPARAMS(3) = "None"
                         COMPARAMS(4) = "One"
                         COMPARAMS(6) = "1"
                         COMPARAMS(5) = "1"
-                    ElseIf My.Settings.BRANCH = "SRIRACHA" Then
+                    ElseIf CboBranch.Text = "SRIRACHA" Then
                         ' SRIRACHA uses 1200 baud, 7 data bits and even parity; the other two
                         ' branches use 2400 baud, 8 data bits and no parity.
                         COMPARAMS(1) = "1200"
@@ -60,9 +61,9 @@ Partial Public Class MainForm
                     My.Settings.BRANCH = CboBranch.Text
                     My.Settings.COM_PORT = CboCOM.Text
                     My.Settings.Save()
+                    CboCOM.Enabled = False
+                    CboBranch.Enabled = False
                 End If
-                CboCOM.Enabled = False
-                CboBranch.Enabled = False
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try

@@ -58,6 +58,9 @@ Partial Public Class MainForm
     End Function
 
     Private Sub getMinMaxDiff()
+        ' Limits not set below stay 0, so a previous truck's limits are never checked again.
+        min_diff = 0
+        max_diff = 0
         If TbxCustomer.Text.Trim <> "" Then
 
             Try
@@ -75,7 +78,7 @@ Partial Public Class MainForm
                 Dim dataRdr As SqlDataReader = sqlCmd.ExecuteReader
                 If dataRdr.Read Then
                     ' CInt throws on blank or non-numeric text. The Catch shows the message and
-                    ' leaves min_diff and max_diff unchanged.
+                    ' leaves min_diff and max_diff at 0.
                     If CInt(TbxNetWt.Text.Trim) < 200 Then
                         min_diff = 0
                         max_diff = 0
@@ -207,8 +210,9 @@ Partial Public Class MainForm
         End Try
 
 
-        ' The IN record can be cancelled only while no OUT date has been recorded.
-        If TbxOutDate.Text.Trim <> "" Then
+        ' The IN record can be cancelled only once it exists and while no OUT date has been
+        ' recorded.
+        If TbxOutDate.Text.Trim <> "" Or TbxTransaction.Text.Trim = "" Then
             BtnINCancel.Enabled = False
         Else
             BtnINCancel.Enabled = True
@@ -319,6 +323,7 @@ Partial Public Class MainForm
 
                 MsgBox("Save IN Data Completed.")
                 BtnSave.Enabled = False
+                BtnINCancel.Enabled = True
                 isSaved = True
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical)
@@ -396,6 +401,7 @@ Partial Public Class MainForm
 
                 BtnPrint.Enabled = True
                 BtnCutStock.Enabled = True
+                BtnINCancel.Enabled = False
                 isSaved = True
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical)
@@ -437,13 +443,14 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' As with the IN delete, the transaction number comes from getTransNo, not from the form.
+    ''' Unlike the IN delete, the transaction number comes from the form, so an OUT already saved
+    ''' with its D/O rows, which getTransNo no longer finds, can still be cancelled.
     ''' </summary>
     Private Sub DeleteOUTData()
 
         Dim transNo As String = ""
 
-        transNo = getTransNo()
+        transNo = TbxTransaction.Text
 
         Try
             sqlconn.Open()

@@ -69,8 +69,8 @@ Public Class TS002
             scmd.Parameters.AddWithValue("@p_USER_ID", Configuration.LoginUser)
 
             For Each mRow As DataRow In DT_TRANS.Rows
-                ' Rows stay Modified after the commit because AcceptChanges is never called, so a
-                ' second Save sends them again until LoadData reloads the tables.
+                ' Rows are accepted after the commit, so a second Save sends only rows edited
+                ' since.
                 If mRow.RowState = DataRowState.Modified Then
                     scmd.Parameters("@p_TRANS_NO").Value = mRow("TRANS_NO")
                     scmd.Parameters("@p_CUSTOMER").Value = mRow("CUSTOMER")
@@ -81,6 +81,9 @@ Public Class TS002
             Next
 
             SqlTrans.Commit()
+            For Each mRow As DataRow In DT_TRANS.Select("", "", DataViewRowState.ModifiedCurrent)
+                mRow.AcceptChanges()
+            Next
             MsgBox("Save Data Completed.", MsgBoxStyle.OkOnly)
 
         Catch ex As Exception

@@ -76,6 +76,7 @@ Public Class textboxSearchPFRF
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
+            DataUpdating = False
             SearchSqlconn.Close()
         End Try
     End Sub
@@ -221,7 +222,7 @@ Public Class textboxSearchPFRF
         SearchSqlconn = SqlConn
         DBField = PKey
         DBTable = DB_Table
-        SearchQuery = SearchQueryTemplate.Replace("_@SELECT_FILED", DB_Field)
+        SearchQuery = SearchQueryTemplate.Replace("_@FILED FROM", "_@FILED, _@SELECT_FILED FROM").Replace("_@SELECT_FILED", DB_Field)
         SearchQuery = SearchQuery.Replace("_@FILED", PKey)
         SearchQuery = SearchQuery.Replace("_@TABLE", DBTable)
         CountItem = CountItemTemplate.Replace("_@SELECT_FILED", DB_Field)
@@ -251,7 +252,7 @@ Public Class textboxSearchPFRF
         DBTable = DB_Table
         SearchQuery = "SELECT DISTINCT TOP 50 _@FILED FROM _@TABLE WHERE _@FILED LIKE '_@KEY' + '%' ORDER BY _@FILED".Replace("_@FILED", DBField)
         SearchQuery = SearchQuery.Replace("_@TABLE", DBTable)
-        CountItem = CountItemTemplate.Replace("_@FILED", DBField)
+        CountItem = CountItemTemplate.Replace("COUNT(*)", "COUNT(DISTINCT _@FILED)").Replace("_@FILED", DBField)
         CountItem = CountItem.Replace("_@TABLE", DBTable)
 
         GetTopQry = GetTopQryTemplate.Replace("_@FILED", DBField)

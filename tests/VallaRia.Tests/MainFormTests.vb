@@ -229,6 +229,13 @@ Public Class MainFormTests
         WeighOut(5150)
         Assert.Equal({"Save OUT Data Completed."}, save("CU", 100))
         Assert.Equal(150, CInt(Exec("SELECT NET_WT FROM CSTS_SCALE_TRANS WHERE TRANS_NO = 'T10T'")))
+
+        ' A blank customer has no limits; the previous truck's are not kept.
+        AddTrans("T10U", "J10-U")
+        LeavePlate("J10-U")
+        WeighOut(15000)
+        Assert.Equal({refused & "2 ไม่สามารถบันทึกได้ "}, save("CT2", 9500))
+        Assert.Equal({"Save OUT Data Completed."}, save("", 9500))
     End Sub
 
     <Fact>
@@ -264,6 +271,12 @@ Public Class MainFormTests
         Assert.Equal({"Delete Data Completed."}, TakeMessages())
         Assert.Equal("5000||0", Exec("SELECT CAST(TRUCK_WT AS INT) || '|' || IFNULL(OUT_DATE, '') || '|' || IFNULL(NET_WT, '') FROM CSTS_SCALE_TRANS WHERE TRANS_NO = 'T11B'"))
         Assert.Equal("", UI(Function() MainWindow.TbxOutDate.Text))
+
+        ' An OUT just saved with its D/O rows is no longer open, yet Cancel OUT still returns it.
+        SaveScrapOut("T11C", "J11-3")
+        UI(Sub() MainWindow.BtnOutCancel.PerformClick())
+        Assert.Equal({"Delete Data Completed."}, TakeMessages())
+        Assert.Equal("||0", Exec("SELECT IFNULL(OUT_DATE, '') || '|' || IFNULL(MASTER_LIST, '') || '|' || (SELECT COUNT(*) FROM CSTS_DO_LIST WHERE TRANS_NO = 'T11C') FROM CSTS_SCALE_TRANS WHERE TRANS_NO = 'T11C'"))
     End Sub
 
     <Fact>

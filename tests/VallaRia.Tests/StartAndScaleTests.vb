@@ -32,8 +32,11 @@ Public Class StartAndScaleTests
 
     <Fact>
     Public Sub Connect_SavesBranchAndPortAndDisconnectFreesTheChoice()
+        ConnectScale("SRIRACHA")
         ConnectScale("NAVA")
         Assert.Equal("CONNECTED", UI(Function() CStr(MainWindow.BtnConnect.Tag)))
+        ' The line is opened with the chosen branch's settings, not the previously saved one's.
+        Assert.Equal({"2400", "8", "None"}, CType(GetType(MainForm).GetField("comparams", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(MainWindow), String()).Skip(1).Take(3).ToArray())
         Assert.Equal("NAVA", VallaRia.My.MySettings.Default.BRANCH)
         Assert.Equal(ScalePort, VallaRia.My.MySettings.Default.COM_PORT)
         Assert.False(UI(Function() MainWindow.CboBranch.Enabled))
