@@ -59,20 +59,20 @@ Partial Public Class MainForm
                     Try
                         '--------------------------------Select Data to DataAdapter--------------------------------------
                         SQLDA = New SqlDataAdapter
-                        Dim dbName As String = TbxMasterSheetNo.Text.Trim
+                        Dim masterSheetNo As String = TbxMasterSheetNo.Text.Trim
                         Dim currentCon As SqlConnection
                         ' Only the first two characters choose the database; the query text is
                         ' chosen separately below, so the connection and the query need not follow
                         ' the same prefix.
-                        If dbName.StartsWith("MW") Then
+                        If masterSheetNo.StartsWith("MW") Then
                             currentCon = sqlconn_CSMW
-                        ElseIf dbName.StartsWith("MB") Then
+                        ElseIf masterSheetNo.StartsWith("MB") Then
                             currentCon = sqlconn_CSMB
-                        ElseIf dbName.StartsWith("MI") Then
+                        ElseIf masterSheetNo.StartsWith("MI") Then
                             currentCon = sqlconn_CSMI
-                        ElseIf dbName.StartsWith("MA") Then
+                        ElseIf masterSheetNo.StartsWith("MA") Then
                             currentCon = sqlconn_CSMA
-                        ElseIf dbName.StartsWith("MS") Then
+                        ElseIf masterSheetNo.StartsWith("MS") Then
                             currentCon = sqlconn_CSMS
                         Else
                             currentCon = sqlconn
@@ -84,7 +84,7 @@ Partial Public Class MainForm
                         ' reads the local CS_LOADING_CHECKED, MS reads the table through the CSMS
                         ' linked name, and every other prefix reads it through the CSMW linked
                         ' name.
-                        If dbName.StartsWith("MN") Then
+                        If masterSheetNo.StartsWith("MN") Then
                             ' The sheet's orders come from four sources joined by UNION: CS_DO,
                             ' CS_TEMP_DO, CS_DO_TD and CS_INTERNAL_DO, each skipping rows with a
                             ' CANCEL_FLAG. The temporary and TD orders are typed '3', and internal
@@ -141,7 +141,7 @@ Partial Public Class MainForm
                                                               "   GROUP BY D.DO_NO, D.DO_TYPE, D.CUST_CODE, D.DO_DATE, L.DO_NO, L.[STATUS] " & vbCrLf & _
                                                               " ) A " & vbCrLf & _
                                                               " ORDER BY A.DO_NO "
-                        ElseIf dbName.StartsWith("MS") Then
+                        ElseIf masterSheetNo.StartsWith("MS") Then
                             ' Same query as the MN branch, except that loading checks come through
                             ' the CSMS linked name.
                             SQLDA.SelectCommand.CommandText = " SELECT @MASTER_SHEET_NO MASTER_SHEET_NO, A.DO_NO, A.DO_TYPE, A.CUST_CODE, A.VENDOR_NAME, DO_QTY, DO_WT, " & _
