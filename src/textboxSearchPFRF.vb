@@ -39,7 +39,7 @@ Public Class textboxSearchPFRF
     Private Sub Search()
         Try
 
-            Dim OldCountCommand As SqlCommand
+            Dim CountCommand As SqlCommand
             Dim DataSetter As SqlDataAdapter
 
             SearchSqlconn.Open()
@@ -63,10 +63,10 @@ Public Class textboxSearchPFRF
             Dim ItemInPage As Integer = SearchDT.Rows.Count
 
 
-            OldCountCommand = SearchSqlconn.CreateCommand
-            OldCountCommand.CommandText = CountItem.Replace("_@KEY", popupTextbox.Text.Trim().Replace("'", "''"))
+            CountCommand = SearchSqlconn.CreateCommand
+            CountCommand.CommandText = CountItem.Replace("_@KEY", popupTextbox.Text.Trim().Replace("'", "''"))
 
-            Dim rdr As SqlDataReader = OldCountCommand.ExecuteReader
+            Dim rdr As SqlDataReader = CountCommand.ExecuteReader
             If rdr.Read Then
                 CurrentItemCount = rdr("ITEM_COUNT")
             End If
@@ -86,10 +86,10 @@ Public Class textboxSearchPFRF
         Try
 
             SearchSqlconn.Open()
-            Dim getTopCSqlCommand As SqlCommand = SearchSqlconn.CreateCommand
-            getTopCSqlCommand.CommandText = GetTopQry
+            Dim getTopSqlCommand As SqlCommand = SearchSqlconn.CreateCommand
+            getTopSqlCommand.CommandText = GetTopQry
 
-            Dim rdr As SqlDataReader = getTopCSqlCommand.ExecuteReader
+            Dim rdr As SqlDataReader = getTopSqlCommand.ExecuteReader
             If rdr.Read Then
                 ReturnValue = rdr(DBField).ToString
             End If
@@ -180,10 +180,10 @@ Public Class textboxSearchPFRF
         Try
 
             SearchSqlconn.Open()
-            Dim getDownSqlCommand As SqlCommand = SearchSqlconn.CreateCommand
-            getDownSqlCommand.CommandText = IsExistQry.Replace("_@KEY", popupTextbox.Text.Trim().Replace("'", "''"))
+            Dim isExistSqlCommand As SqlCommand = SearchSqlconn.CreateCommand
+            isExistSqlCommand.CommandText = IsExistQry.Replace("_@KEY", popupTextbox.Text.Trim().Replace("'", "''"))
 
-            Dim rdr As SqlDataReader = getDownSqlCommand.ExecuteReader
+            Dim rdr As SqlDataReader = isExistSqlCommand.ExecuteReader
             If rdr.Read Then
                 ReturnValue = True
             End If
@@ -312,7 +312,6 @@ Public Class textboxSearchPFRF
 
     Private Sub GridView1_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles GridView1.FocusedRowChanged
         If GridControl1.IsFocused And Not DataUpdating AndAlso e.FocusedRowHandle <> -999999 Then
-            Dim IsFound = GridView1.Columns.Contains(GridView1.Columns.ColumnByName(DBField))
             popupTextbox.Text = GridView1.GetFocusedRowCellValue(DBField).ToString()
         End If
     End Sub
