@@ -105,7 +105,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' The port settings start from RS232.DefaultParams.
     ''' </summary>
-    Dim comparams() As String = RS232.DefaultParams
+    Dim COMPARAMS() As String = RS232.DefaultParams
     ''' <summary>
     ''' RawData(50) declares 51 bytes, indexes 0 to 50. RawDataIndex must stay in that range before
     ''' each write, or an IndexOutOfRangeException is thrown.

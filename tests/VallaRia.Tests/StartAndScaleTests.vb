@@ -36,7 +36,7 @@ Public Class StartAndScaleTests
         ConnectScale("NAVA")
         Assert.Equal("CONNECTED", UI(Function() CStr(MainWindow.BtnConnect.Tag)))
         ' The line is opened with the chosen branch's settings, not the previously saved one's.
-        Assert.Equal({"2400", "8", "None"}, CType(GetType(MainForm).GetField("comparams", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(MainWindow), String()).Skip(1).Take(3).ToArray())
+        Assert.Equal({"2400", "8", "None"}, CType(GetType(MainForm).GetField("COMPARAMS", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(MainWindow), String()).Skip(1).Take(3).ToArray())
         Assert.Equal("NAVA", VallaRia.My.MySettings.Default.BRANCH)
         Assert.Equal(ScalePort, VallaRia.My.MySettings.Default.COM_PORT)
         Assert.False(UI(Function() MainWindow.CboBranch.Enabled))
