@@ -89,7 +89,7 @@ Partial Public Class MainForm
         Dim BufferWt As Integer = 0
         ' TbxRawWt must hold a whole number here, because CInt throws on blank or non-numeric
         ' text.
-        BufferWt = CInt(TbxRawWt.Text.ToString)
+        BufferWt = CInt(TbxRawWt.Text)
         If BufferWt <> Configuration.BufferWt Then Configuration.TimeCounter = 0
         Configuration.BufferWt = BufferWt
         Configuration.TimeCounter += 1

@@ -247,10 +247,10 @@ Partial Public Class MainForm
         ' The percentage check runs only when both bounds are nonzero. Under 200 net both are set
         ' to 0, so small loads are never checked.
         If min_diff <> 0 And max_diff <> 0 Then
-            If CDec(TbxSumDiffPercent.Text.Trim.ToString) < min_diff Then
+            If CDec(TbxSumDiffPercent.Text.Trim) < min_diff Then
                 MsgBox("น้ำหนักชั่งจริงและน้ำหนัก D/O ต่างกันมากกว่า [ค่ามาตรฐานลบ] " & min_diff & " ไม่สามารถบันทึกได้ ", MsgBoxStyle.Exclamation)
                 Return False
-            ElseIf CDec(TbxSumDiffPercent.Text.Trim.ToString) > max_diff Then
+            ElseIf CDec(TbxSumDiffPercent.Text.Trim) > max_diff Then
                 MsgBox("น้ำหนักชั่งจริงและน้ำหนัก D/O ต่างกันมากกว่า [ค่ามาตรฐานบวก] " & max_diff & " ไม่สามารถบันทึกได้ ", MsgBoxStyle.Exclamation)
                 Return False
             End If
@@ -264,12 +264,12 @@ Partial Public Class MainForm
         ' stay True, so the scan check passes.
         For Each _row As DataRow In DT_DO.Rows
             If _row("LD_CHECK").ToString = "" Then
-                isAllSC_Check = False
+                isAllLD_Check = False
             End If
         Next
         For Each _row As DataRow In DT_DO.Rows
             If _row("SL_CHECK").ToString = "" Then
-                isAllLD_Check = False
+                isAllSC_Check = False
             End If
         Next
 
@@ -277,7 +277,7 @@ Partial Public Class MainForm
         ' missing loading scan is reported ahead of a missing scale scan.
         If (isAllSC_Check And isAllLD_Check) Or TbxMasterSheetNo.Text = "SCRAP" Then
             Return True
-        ElseIf Not isAllSC_Check Then
+        ElseIf Not isAllLD_Check Then
             MsgBox("D/O นี้ยังไม่ได้ Scan Loading Check", MsgBoxStyle.Critical)
             Return False
         Else
